@@ -232,7 +232,7 @@ Public Class SERebuild
     Path, FileIO.SearchOption.SearchTopLevelOnly, Filter)
             FileCount = foundFile.Length
             If foundFile.Length + Path.Length - sFolderPath.Length > maxlen Then maxlen = FileCount
-            If TopLevelFolder = True Then
+            If bTopLevelFolder = True Then
                 ' Strips the base folder from the full name. A root such as "C:\" already ends in
                 ' a separator: "C:\a.par" becomes "a.par".
                 FileEntry = foundFile.Substring(basepath, FileCount - basepath)
