@@ -197,7 +197,7 @@ Partial Class SERebuild
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100!))
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 125!))
         Me.TableLayoutPanel2.Controls.Add(Me.chkPar, 0, 3)
-        Me.TableLayoutPanel2.Controls.Add(Me.chkSub, 0, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.chkSub, 1, 1)
         Me.TableLayoutPanel2.Controls.Add(Me.chkAssembly, 0, 1)
         Me.TableLayoutPanel2.Controls.Add(Me.chkSheetmetal, 0, 2)
         Me.TableLayoutPanel2.Controls.Add(Me.Label1, 0, 0)

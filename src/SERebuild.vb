@@ -106,6 +106,8 @@ Public Class SERebuild
 
     Private Sub btnUpdateFiles_Click( sender As Object,  e As EventArgs) Handles btnUpdateFiles.Click
         lstFiles.Items.Clear()                                  'Prepare 
+        ReDim sFolders(1)                                       'Reset the list of sub folders
+        sFolders(0) = sFolderPath                               'First entry   -   Top directory
         GetSubFolders(sFolderPath)                              'Find sub folder
         FolderList()                                            'Update select folder list
         LoadFileList()                                          'Update the SE file list
