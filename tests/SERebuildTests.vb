@@ -38,9 +38,37 @@ Public Class SERebuildTests
         Application.DoEvents()
     End Sub
 
+    ' Presses Process and returns what the stand-in's assembly was given, one line an insert.
+    Private Function Process() As String()
+        Dim added As New IO.StringWriter
+        Dim stdout = Console.Out
+        Console.SetOut(added)
+        Try
+            frm.btnProcess.PerformClick()
+        Finally
+            Console.SetOut(stdout)
+        End Try
+        Return added.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     Private Function Listed() As String()
         Return frm.lstFiles.Items.Cast(Of String).ToArray()
     End Function
+
+    <Fact>
+    Public Sub StartTakesTheDefaultsOrTheStoredSettingsWithinTheirBounds()
+        Start()
+        Assert.Equal({sDir}, frm.lstPath.Items.Cast(Of String))
+        Assert.Equal({"0.00", "250.00", "0.00"}, {frm.txtX.Text, frm.txtY.Text, frm.txtZ.Text})
+        Assert.Equal(New Drawing.Rectangle(50, 50, 600, 400), frm.Bounds)
+        Assert.True(frm.chkPar.Checked And frm.chkSheetmetal.Checked And frm.chkAssembly.Checked And frm.chkSub.Checked)
+        frm.Dispose()
+
+        Start("Xpos", "-20", "Ypos", "30", "Breite", "100", "Höhe", "500", "dX", "12.5", "dY", "0", "dZ", "-3", "psm", "False")
+        Assert.Equal({"12.50", "0.00", "-3.00"}, {frm.txtX.Text, frm.txtY.Text, frm.txtZ.Text})
+        Assert.Equal(New Drawing.Rectangle(0, 30, 600, 500), frm.Bounds)
+        Assert.False(frm.chkSheetmetal.Checked)
+    End Sub
 
     <Fact>
     Public Sub UpdateFileListListsTheChosenTypesOfTheFolderAndItsSubfoldersOnce()
@@ -75,5 +103,79 @@ Public Class SERebuildTests
         Assert.Equal({"a.par", "c.asm", "sub/d.par"}, Listed())
         frm.chkSub.Checked = False
         Assert.Equal({"a.par", "c.asm"}, Listed())
+    End Sub
+
+    <Fact>
+    Public Sub TypedOffsetsBecomeTheStepAndTextThatDoesNotParseCountsAsZero()
+        Start()
+        frm.btnUpdateFiles.PerformClick()
+        frm.txtX.Text = "100"
+        frm.txtY.Text = "abc"
+        frm.txtZ.Text = "20"
+        Assert.Equal("added " & sDir & "\b.psm at 0.1 0 0.02", Process()(1))
+    End Sub
+
+    <Fact>
+    Public Sub ProcessAddsAllOrTheSelectedFilesInARowAndSkipsAGoneFile()
+        Start()
+        frm.btnUpdateFiles.PerformClick()
+        IO.File.Delete(IO.Path.Combine(sDir, "b.psm"))
+        Assert.Equal({"added " & sDir & "\a.par at 0 0 0",
+                      "added " & sDir & "\c.asm at 0 0.5 0",
+                      "added " & sDir & "\sub/d.par at 0 0.75 0"}, Process())
+
+        frm.lstFiles.SetSelected(2, True)
+        frm.lstFiles.SetSelected(3, True)
+        Assert.Equal({"added " & sDir & "\c.asm at 0 0 0",
+                      "added " & sDir & "\sub/d.par at 0 0.25 0"}, Process())
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickOnTheFileListClearsTheSelectionSoProcessAddsAll()
+        Start()
+        frm.btnUpdateFiles.PerformClick()
+        frm.lstFiles.SetSelected(1, True)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(frm.lstFiles, {EventArgs.Empty})
+        Assert.Equal(4, Process().Length)
+    End Sub
+
+    <Fact>
+    Public Sub ExitWritesTheSettingsBackForTheNextStart()
+        Start()
+        frm.Bounds = New Drawing.Rectangle(70, 80, 700, 450)
+        frm.txtX.Text = "5"
+        frm.txtZ.Text = "7"
+        frm.chkAssembly.Checked = False
+        frm.btnExit.PerformClick()
+        frm.Dispose()
+
+        frm = New SERebuild
+        frm.Show()
+        Assert.Equal(New Drawing.Rectangle(70, 80, 700, 450), frm.Bounds)
+        Assert.Equal({"5.00", "250.00", "7.00"}, {frm.txtX.Text, frm.txtY.Text, frm.txtZ.Text})
+        Assert.Equal({sDir}, frm.lstPath.Items.Cast(Of String))
+        Assert.False(frm.chkAssembly.Checked)
+        Assert.True(frm.chkSub.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub BrowseToFolderListsTheChosenFolder()
+        Start("FolderPath", IO.Path.GetTempPath())
+        frm.fbdPath.SelectedPath = sDir
+        Dim answer As New Timer With {.Interval = 10}
+        AddHandler answer.Tick, Sub()
+                                    For Each dialog As Form In Application.OpenForms
+                                        If dialog IsNot frm AndAlso dialog.AcceptButton IsNot Nothing Then
+                                            answer.Stop()
+                                            dialog.AcceptButton.PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        frm.btnBrowse.PerformClick()
+        Assert.Equal({sDir, sDir & "\sub"}, frm.lstPath.Items.Cast(Of String))
+        Assert.Equal({"a.par", "b.psm", "c.asm", "sub/d.par"}, Listed())
     End Sub
 End Class
