@@ -85,10 +85,10 @@ Public Class SERebuild
     End Sub
 
     Private Sub btnBrowse_Click( sender As Object,  e As EventArgs) Handles btnBrowse.Click
+        If fbdPath.ShowDialog() <> DialogResult.OK Then Exit Sub 'Allow a new selection from the directory
         ' Two slots: slot 0 takes the top folder, and slot 1 is the empty spare that GetSubFolders
         ' keeps pushing ahead.
         ReDim sFolders(1)                                       'Reset the list of sub folders
-        fbdPath.ShowDialog()                                    'Allow a new selection from the directory
         sFolderPath = fbdPath.SelectedPath                      'SelectedPath updated by user selection
         FileIO.FileSystem.CurrentDirectory = sFolderPath        'We also change the current directory
         sFolders(0) = sFolderPath                               'Store the current selected path
@@ -203,7 +203,7 @@ Public Class SERebuild
     End Sub
     Public Sub SetFilters()                     'Set the individual filter lists for enumeration use
         nFilters = -1                           'Reset number of file types to be considered
-        If chkSub.Checked = True Then
+        If chkPar.Checked = True Then
             nFilters = nFilters + 1
             Filters(nFilters) = "*.par"
         End If
@@ -233,7 +233,7 @@ Public Class SERebuild
         For Each foundFile As String In FileIO.FileSystem.GetFiles(
     Path, FileIO.SearchOption.SearchTopLevelOnly, Filter)
             FileCount = foundFile.Length
-            If foundFile.Length + Path.Length - sFolderPath.Length > maxlen Then maxlen = FileCount
+            If FileCount - basepath > maxlen Then maxlen = FileCount - basepath
             If bTopLevelFolder = True Then
                 ' Strips the base folder from the full name. A root such as "C:\" already ends in
                 ' a separator: "C:\a.par" becomes "a.par".

@@ -159,22 +159,34 @@ Public Class SERebuildTests
         Assert.True(frm.chkSub.Checked)
     End Sub
 
+    ' Presses Browse to Folder and answers the folder dialog with the button that answer picks.
+    Private Sub Browse(answer As Func(Of Form, IButtonControl))
+        Dim timer As New Timer With {.Interval = 10}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog As Form In Application.OpenForms
+                                       If dialog IsNot frm AndAlso dialog.AcceptButton IsNot Nothing Then
+                                           timer.Stop()
+                                           answer(dialog).PerformClick()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        frm.btnBrowse.PerformClick()
+    End Sub
+
     <Fact>
-    Public Sub BrowseToFolderListsTheChosenFolder()
+    Public Sub BrowseToFolderListsTheChosenFolderAndCancelKeepsTheLists()
+        Start()
+        frm.btnUpdateFiles.PerformClick()
+        Browse(Function(dialog) dialog.CancelButton)
+        Assert.Equal({sDir, sDir & "\sub"}, frm.lstPath.Items.Cast(Of String))
+        Assert.Equal({"a.par", "b.psm", "c.asm", "sub/d.par"}, Listed())
+
+        frm.Dispose()
         Start("FolderPath", IO.Path.GetTempPath())
         frm.fbdPath.SelectedPath = sDir
-        Dim answer As New Timer With {.Interval = 10}
-        AddHandler answer.Tick, Sub()
-                                    For Each dialog As Form In Application.OpenForms
-                                        If dialog IsNot frm AndAlso dialog.AcceptButton IsNot Nothing Then
-                                            answer.Stop()
-                                            dialog.AcceptButton.PerformClick()
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        frm.btnBrowse.PerformClick()
+        Browse(Function(dialog) dialog.AcceptButton)
         Assert.Equal({sDir, sDir & "\sub"}, frm.lstPath.Items.Cast(Of String))
         Assert.Equal({"a.par", "b.psm", "c.asm", "sub/d.par"}, Listed())
     End Sub
