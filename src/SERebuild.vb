@@ -217,14 +217,13 @@ Public Class SERebuild
         End If
     End Sub
     Private Sub FileList(Path As String, Filter As String)
-        Dim oFileNames1(3), oFileNames2(3), oFilenames3(3)
         Dim FileEntry As String
-        Dim FileCount As Integer
-        Dim basepath As Integer
+        Dim FileNameLength As Integer
+        Dim BasePathLength As Integer
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
-        basepath = sFolderPath.Length
+        BasePathLength = sFolderPath.Length
         ' Changes the process-wide current directory to each folder that gets scanned.
         My.Computer.FileSystem.CurrentDirectory = Path
         txtStatus.Text = "Generating file list"
@@ -232,16 +231,16 @@ Public Class SERebuild
 
         For Each foundFile As String In FileIO.FileSystem.GetFiles(
     Path, FileIO.SearchOption.SearchTopLevelOnly, Filter)
-            FileCount = foundFile.Length
-            If FileCount - basepath > maxlen Then maxlen = FileCount - basepath
+            FileNameLength = foundFile.Length
+            If FileNameLength - BasePathLength > maxlen Then maxlen = FileNameLength - BasePathLength
             If bTopLevelFolder = True Then
                 ' Strips the base folder from the full name. A root such as "C:\" already ends in
                 ' a separator: "C:\a.par" becomes "a.par".
-                FileEntry = foundFile.Substring(basepath, FileCount - basepath)
+                FileEntry = foundFile.Substring(BasePathLength, FileNameLength - BasePathLength)
             Else
                 ' Skips the separator after the base folder as well. For "C:\Work",
                 ' "C:\Work\Sub\a.par" becomes "Sub\a.par".
-                FileEntry = foundFile.Substring(basepath + 1, FileCount - basepath - 1)
+                FileEntry = foundFile.Substring(BasePathLength + 1, FileNameLength - BasePathLength - 1)
             End If
             lstFiles.Items.Add(FileEntry)
         Next
