@@ -115,36 +115,36 @@ Public Class SERebuild
     End Sub
 
     Private Sub GetSubFolders(strDir)                           '-----search sub folder
-        Dim strFiles, arrSubFolders() As String
+        Dim strEntry, arrSubFolders() As String
 
         ' A trailing separator is removed so the "\" appended below is not doubled.
         If strDir.substring(strDir.length - 1, 1) = Slash Then
             strDir = strDir.substring(0, strDir.length - 1)
         End If
 
-        strFiles = Dir(strDir & "\", FileAttribute.Directory)
+        strEntry = Dir(strDir & "\", FileAttribute.Directory)
         ' Dir with FileAttribute.Directory also returns plain files, so each entry still needs the
         ' GetAttr check before it counts as a folder.
-        Do While strFiles <> ""
-            If strFiles <> "." And strFiles <> ".." Then        ' Skip .. and . as there's no doubt they have folders!
-                If (GetAttr(strDir & "\" & strFiles) And FileAttribute.Directory) = FileAttribute.Directory Then
+        Do While strEntry <> ""
+            If strEntry <> "." And strEntry <> ".." Then        ' Skip .. and . as there's no doubt they have folders!
+                If (GetAttr(strDir & "\" & strEntry) And FileAttribute.Directory) = FileAttribute.Directory Then
                     'this is the part that counts
                     If IsInitializedArrayOfStrings(arrSubFolders) = False Then
                         ReDim arrSubFolders(0)
                     Else
                         ReDim Preserve arrSubFolders(UBound(arrSubFolders) + 1)
                     End If
-                    arrSubFolders(UBound(arrSubFolders)) = strDir & "\" & strFiles
+                    arrSubFolders(UBound(arrSubFolders)) = strDir & "\" & strEntry
 
                     '----- now recursive part...
                     ReDim Preserve sFolders(UBound(sFolders) + 1)
                     ' sFolders grows by one per folder found, and the new path goes into the
                     ' second-to-last slot, so the last slot always stays empty; readers stop at
                     ' UBound - 1.
-                    sFolders(UBound(sFolders) - 1) = strDir & "\" & strFiles
+                    sFolders(UBound(sFolders) - 1) = strDir & "\" & strEntry
                 End If
             End If
-            strFiles = Dir()
+            strEntry = Dir()
         Loop
 
         ' Recursion waits until the Dir loop is done, because Dir() keeps a single shared search
