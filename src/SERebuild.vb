@@ -45,7 +45,7 @@ Public Class SERebuild
             If Xpos < 0 Then Xpos = 0
             Dim Ypos As Integer = CType(regApp.GetValue("Ypos", 50), Integer)
             If Ypos < 0 Then Ypos = 0
-            Dim Breite As Integer = CType(regApp.GetValue("Breite", CInt(600)), Integer)
+            Dim Breite As Integer = CType(regApp.GetValue("Breite", 600), Integer)
             If Breite < 600 Then Breite = 600
             Dim Höhe As Integer = CType(regApp.GetValue("Höhe", 400), Integer)
             If Höhe < 400 Then Höhe = 400
@@ -303,8 +303,8 @@ Public Class SERebuild
                     ' from file to file.
                     Occur.AddWithTransform(strFilePath, x, y, z, 0, 0, 0)
                     Count = Count + 1
-                    txtStatus.Text = "document added:   " & CType(Count, String) & vbTab & strFilePath
-                Catch Stuff As Exception
+                    txtStatus.Text = "document added:   " & Count & vbTab & strFilePath
+                Catch ex As Exception
                 End Try
                 ' The offset advances even when the insert above failed, so a file that cannot be
                 ' added leaves a gap in the row. With dY = 250, the files land at Y = 0, 0.25, 0.5
@@ -319,8 +319,8 @@ Public Class SERebuild
                     strFilePath = sFolderPath & "\" & selItem
                     Occur.AddWithTransform(strFilePath, x, y, z, 0, 0, 0)
                     Count = Count + 1
-                    txtStatus.Text = "document added:   " & CType(Count, String) & vbTab & strFilePath
-                Catch Stuff As Exception
+                    txtStatus.Text = "document added:   " & Count & vbTab & strFilePath
+                Catch ex As Exception
                 End Try
                 x = x + dX / 1000
                 y = y + dY / 1000
