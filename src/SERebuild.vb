@@ -34,11 +34,6 @@ Public Class SERebuild
         End If
 
         If regApp IsNot Nothing Then 'Alles anzeigen lassen
-            Using g As Graphics = CreateGraphics()
-                Dim ScalingX As Single = g.DpiX * 16 / 100
-                Dim ScalingY As Single = g.DpiY * 16 / 100
-            End Using
-
             ' The Closing handler stores these values as strings; CType converts them back.
             ' Position is clamped at 0 and size at a minimum of 600 x 400.
             Dim Xpos As Integer = CType(regApp.GetValue("Xpos", 50), Integer)
